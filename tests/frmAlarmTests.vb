@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Each test writes its day files into a temporary device folder, sets FilePath and shows
 ' frmAlarm with its DeviceName, as the start does.
 Public Class frmAlarmTests
