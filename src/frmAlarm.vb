@@ -33,15 +33,16 @@ Public Class frmAlarm
         ' Sorting by name puts the latest day last, provided the date parts in the names are
         ' zero-padded.
         Array.Sort(Files)
-        ' The window opens on the newest file. An empty directory gives -1, and the Files(-1)
-        ' lookup that follows throws.
+        ' The window opens on the newest file. An empty directory gives -1, and no day is read.
         fileIndex = Files.Length - 1
 
-        Dim tm As Date = getDate(Files(fileIndex))
-        lblDay.Text = tm.ToString("dddd")
-        lblDate.Text = tm.ToString("dd-MM-yyyy")
+        If fileIndex >= 0 Then
+            Dim tm As Date = getDate(Files(fileIndex))
+            lblDay.Text = tm.ToString("dddd")
+            lblDate.Text = tm.ToString("dd-MM-yyyy")
 
-        readData(Files(fileIndex))
+            readData(Files(fileIndex))
+        End If
 
         Me.Width = 230
         lblNoData.Left = (Me.Width - lblNoData.Width) / 2
@@ -82,9 +83,7 @@ Public Class frmAlarm
         While (True)
             s = SR.ReadLine()
 
-            ' An empty line also compares equal to Nothing, so reading stops at the first blank
-            ' line as well as at the end of the file.
-            If s = Nothing Then Exit While
+            If s Is Nothing Then Exit While
 
             Parameters = s.Split({";"c})
 
@@ -209,7 +208,7 @@ Public Class frmAlarm
 
     Private Sub picBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picBack.Click
         ' Stepping stops at the oldest and newest files.
-        If fileIndex = 0 Then
+        If fileIndex <= 0 Then
             Return
         End If
 

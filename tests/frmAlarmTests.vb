@@ -31,6 +31,15 @@ Public Class frmAlarmTests
             Assert.Equal("14-12-2026", frm.lblDate.Text)
             Assert.Equal({" 10:00:00|30°C"}, Rows(frm))
         End Using
+
+        ' A device folder with no day file yet opens empty and loads to its end, where the width
+        ' is set; stepping back stays there.
+        Using frm = OpenDevice()
+            Assert.Equal(230, frm.Width)
+            Click(frm.picBack)
+            Assert.Empty(frm.lsvAlarm.Items)
+            Assert.True(frm.lblNoData.Visible)
+        End Using
     End Sub
 
     <Fact>
