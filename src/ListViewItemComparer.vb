@@ -3,10 +3,8 @@ Imports System.Collections
 Class ListViewItemComparer
     Implements IComparer
 
-    Public Function Compare(ByVal x As [Object], ByVal y As [Object]) As Integer Implements IComparer.Compare
-        Dim returnVal As Integer = -1
+    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
         ' Both items need a string Tag of at least twelve characters, or Substring throws.
-        returnVal = [String].Compare(CStr(CType(x, System.Windows.Forms.ListViewItem).Tag.Substring(12)), CStr(CType(y, System.Windows.Forms.ListViewItem).Tag.Substring(12)))
-        Return returnVal
+        Return String.Compare(CStr(CType(x, ListViewItem).Tag.Substring(12)), CStr(CType(y, ListViewItem).Tag.Substring(12)))
     End Function
 End Class
