@@ -13,7 +13,7 @@ Public Class frmAlarm
     Dim RowNumber As Integer
     Dim NoData As Boolean
 
-    Private Sub frmDoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmAlarm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Ustawienie kolorów
         '
         Me.Text = DeviceName
@@ -61,7 +61,7 @@ Public Class frmAlarm
 
     End Function
 
-    Private Sub frmDoc_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmAlarm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         pnlTitle.Width = Me.Width
         lsvAlarm.Width = Me.Width - 6
         lsvAlarm.Height = Me.Height - pnlTitle.Height - 32
