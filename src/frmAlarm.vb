@@ -7,8 +7,8 @@ Public Class frmAlarm
 
     ' Kolory wiersza:
     '
-    Dim RowColor1 = System.Drawing.Color.White
-    Dim RowColor2 = System.Drawing.Color.FromArgb(206, 241, 237)
+    Dim RowColor1 = Color.White
+    Dim RowColor2 = Color.FromArgb(206, 241, 237)
     Dim RowColorSelect As Boolean
     Dim RowNumber As Integer
     Dim NoData As Boolean
@@ -49,12 +49,11 @@ Public Class frmAlarm
     End Sub
 
     Private Function getDate(ByVal file As String) As Date
-        Dim L, SplitVal() As String
+        Dim SplitVal() As String
 
         ' The file name must end in year_month_day with a four-character extension after it, for
         ' example "x_2020_01_31.txt". Val gives 0 for non-numeric parts, and New Date then throws.
-        L = file.Substring(file.Length - 14, 10)
-        SplitVal = Split(L, "_")
+        SplitVal = Split(file.Substring(file.Length - 14, 10), "_")
 
         Return New Date(CInt(Val(SplitVal(0))), CInt(Val(SplitVal(1))), CInt(Val(SplitVal(2))))
 
@@ -70,7 +69,7 @@ Public Class frmAlarm
     Private Sub readData(ByVal file As String)
         Dim SR As StreamReader
         Dim s As String
-        Dim Parameters() As String = Nothing
+        Dim Parameters() As String
         Dim lvItem As ListViewItem
         Dim tmTime As Date
 
@@ -80,7 +79,7 @@ Public Class frmAlarm
 
         SR = New StreamReader(file)
 
-        While (True)
+        While True
             s = SR.ReadLine()
 
             If s Is Nothing Then Exit While
@@ -176,7 +175,7 @@ Public Class frmAlarm
 
             Ret = Ret & "," & Pos2.ToString()
 
-            Pos3 = (pos) And &H1F
+            Pos3 = pos And &H1F
             If Pos3 And &H10 Then
                 Pos3 -= 31
             End If
